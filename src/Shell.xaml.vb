@@ -1,0 +1,26 @@
+Imports System.Windows
+Imports Telerik.Windows.Controls.Navigation
+Imports TabControlAndPrism.ViewModels
+
+Partial Public Class Shell
+    Inherits Window
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+  Private Sub selectView1_Click(sender As Object, e As RoutedEventArgs)
+    Dim shellView = (TryCast(Me.DataContext, ShellViewModel))
+    shellView.SelectView1()
+  End Sub
+
+    ''' <summary>
+    ''' Select View1 stays disabled until this runs, because SelectView1 looks up the view
+    ''' registered as view1.
+    ''' </summary>
+    Private Sub createViews_Click(sender As Object, e As RoutedEventArgs)
+        Dim shellView = (TryCast(Me.DataContext, ShellViewModel))
+        shellView.CreateViews()
+        selectView1.IsEnabled = True
+    End Sub
+End Class

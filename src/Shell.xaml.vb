@@ -16,11 +16,13 @@ Partial Public Class Shell
 
     ''' <summary>
     ''' Select View1 stays disabled until this runs, because SelectView1 looks up the view
-    ''' registered as view1.
+    ''' registered as view1. Create Views is disabled after it, since the region takes each view
+    ''' name once.
     ''' </summary>
     Private Sub createViews_Click(sender As Object, e As RoutedEventArgs)
         Dim shellView = (TryCast(Me.DataContext, ShellViewModel))
         shellView.CreateViews()
         selectView1.IsEnabled = True
+        createViews.IsEnabled = False
     End Sub
 End Class

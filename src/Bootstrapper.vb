@@ -20,8 +20,7 @@ Public Class Bootstrapper
     ''' An empty catalog loads no modules; the shell's view model adds the views instead.
     ''' </summary>
     Protected Overrides Function GetModuleCatalog() As IModuleCatalog
-        Dim moduleCatalog = New ModuleCatalog()
-        Return moduleCatalog
+        Return New ModuleCatalog()
     End Function
 
 

@@ -10,8 +10,8 @@ Partial Public Class Shell
     End Sub
 
   Private Sub selectView1_Click(sender As Object, e As RoutedEventArgs)
-    Dim shellView = (TryCast(Me.DataContext, ShellViewModel))
-    shellView.SelectView1()
+    Dim viewModel = TryCast(Me.DataContext, ShellViewModel)
+    viewModel.SelectView1()
   End Sub
 
     ''' <summary>
@@ -20,8 +20,8 @@ Partial Public Class Shell
     ''' name once.
     ''' </summary>
     Private Sub createViews_Click(sender As Object, e As RoutedEventArgs)
-        Dim shellView = (TryCast(Me.DataContext, ShellViewModel))
-        shellView.CreateViews()
+        Dim viewModel = TryCast(Me.DataContext, ShellViewModel)
+        viewModel.CreateViews()
         selectView1.IsEnabled = True
         createViews.IsEnabled = False
     End Sub

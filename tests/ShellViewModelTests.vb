@@ -38,14 +38,14 @@ Public Class ShellViewModelTests
         Dim view1 = New Object()
         region.Add(view1, "view1")
         region.Add(New Object(), "view2")
-        Dim shellView = New ShellViewModel(region)
+        Dim viewModel = New ShellViewModel(region)
         Dim raised = 0
-        AddHandler shellView.PropertyChanged, Sub(sender, e) raised += 1
+        AddHandler viewModel.PropertyChanged, Sub(sender, e) raised += 1
 
-        shellView.SelectView1()
-        shellView.SelectView1()
+        viewModel.SelectView1()
+        viewModel.SelectView1()
 
-        Assert.Same(view1, shellView.SelectedView)
+        Assert.Same(view1, viewModel.SelectedView)
         Assert.Same(view1, region.Activated)
         Assert.Equal(1, raised)
     End Sub

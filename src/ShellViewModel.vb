@@ -10,16 +10,16 @@ Imports TabControlAndPrism.ViewModels
 Public Class ShellViewModel
     Implements INotifyPropertyChanged
 
-    Private _regionmanager As IRegionManager
+    Private _regionManager As IRegionManager
     Private _selectedView As Object
 
     Public Sub New(ByVal regionManager As IRegionManager)
-        _regionmanager = regionManager
+        _regionManager = regionManager
     End Sub
 
     Public Sub CreateViews()
         ' Must match cal:RegionManager.RegionName on the tab control in Shell.xaml.
-        Dim reg As IRegion = _regionmanager.Regions("telRegion")
+        Dim reg As IRegion = _regionManager.Regions("telRegion")
 
         Dim view1 As UserControl = New View1() With {.DataContext = New ViewModel1() With {.DisplayName = "View1"}}
         ' The names given here are the keys SelectView1 uses with GetView.
@@ -30,7 +30,7 @@ Public Class ShellViewModel
     End Sub
 
     Public Sub SelectView1()
-        Dim reg As IRegion = _regionmanager.Regions("telRegion")
+        Dim reg As IRegion = _regionManager.Regions("telRegion")
         SelectedView = reg.GetView("view1")
         reg.Activate(SelectedView)
     End Sub
